@@ -757,10 +757,9 @@ Public Class FormMain
 
         If booFileOpen Then
 
-            ' The target is SaveFileDialogMain.FileName, not the file that was opened. Until Save
-            ' As picks a path, it holds the designer default "carcols.dat", a relative name
-            ' resolved against the current directory. FileMode.Create truncates whatever is there.
-            Dim FileStreamOverWrite As New FileStream(SaveFileDialogMain.FileName, FileMode.Create, FileAccess.Write, FileShare.Read)
+            ' The target is the file that was opened, or the path last chosen with Save As.
+            ' FileMode.Create truncates whatever is there.
+            Dim FileStreamOverWrite As New FileStream(OpenFileDialogMain.FileName, FileMode.Create, FileAccess.Write, FileShare.Read)
             Dim FileReadStreamOverWrite As New StreamWriter(FileStreamOverWrite)
             Dim i As Integer = 0
 
@@ -1173,6 +1172,7 @@ Public Class FormMain
                 FileReadStreamOverWrite.Write("end")
                 FileReadStreamOverWrite.Close()
                 FileStreamOverWrite.Close()
+                OpenFileDialogMain.FileName = SaveFileDialogMain.FileName
                 booFileEdited = False
 
             End If
