@@ -206,9 +206,9 @@ Public Class FormMain
                             strColors(intCounter).G = tmpStr(1)
                             strColors(intCounter).B = tmpStr(2)
                             strColors(intCounter).Prefix = tmpStr(3)
-                            ' Radio is the text before the first '#' with tabs removed. A row
-                            ' without '#' makes IndexOf return -1, and Substring throws.
-                            strColors(intCounter).Radio = CleanString(tmpStr(4).Substring(0, tmpStr(4).IndexOf("#")))
+                            ' Radio is the text before the first '#' with tabs and spaces removed. A
+                            ' row without '#' makes IndexOf return -1, and Substring throws.
+                            strColors(intCounter).Radio = Trim(CleanString(tmpStr(4).Substring(0, tmpStr(4).IndexOf("#"))))
                             ' Number comes from the row's position. The number written in the file
                             ' is not read.
                             strColors(intCounter).Number = "# " & intCounter
@@ -364,8 +364,7 @@ Public Class FormMain
 
                 End If
 
-                ' Unlike col and car3, this section does not skip lines starting with '#'. Every
-                ' non-blank line before "end" becomes an entry.
+                ' Like col and car3, this section skips blank lines and lines starting with '#'.
                 If strRead = "car4" Then
 
                     Do
@@ -377,6 +376,8 @@ Public Class FormMain
                             Exit Do
 
                         ElseIf strRead = "" Then
+
+                        ElseIf strRead.Substring(0, 1) = "#" Then
 
                         Else
 
@@ -707,7 +708,7 @@ Public Class FormMain
                 If frmColorDetails.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
                     'Save the changes
-                    picColors(intPictureBoxNumber).Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & frmColorDetails.ComboBoxRadioPrefix.Text & ", # " & intPictureBoxNumber & ", " & frmColorDetails.TextBoxColorName.Text & ", " & frmColorDetails.ComboBoxRadioColor.Text
+                    picColors(intPictureBoxNumber).Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & frmColorDetails.ComboBoxRadioPrefix.Text & ", " & frmColorDetails.ComboBoxRadioColor.Text & ", # " & intPictureBoxNumber & ", " & frmColorDetails.TextBoxColorName.Text
                     ' The swatch's BackColor has already changed, but strColors and the Tag change
                     ' only if the details form also returns OK. Save writes strColors, so a
                     ' cancelled details form leaves the swatch showing a colour that is not saved.
@@ -903,8 +904,7 @@ Public Class FormMain
             'Car4 Stream
             FileReadStreamOverWrite.WriteLine("end")
             FileReadStreamOverWrite.WriteLine("")
-            ' No comment lines are written between car4 and its end. The reader takes every
-            ' non-blank line in that section as a car entry and does not skip '#' lines.
+            ' No comment lines are written between car4 and its end.
             FileReadStreamOverWrite.WriteLine("car4")
 
             For i = 0 To lstCar4.Count - 1
@@ -1333,13 +1333,29 @@ Public Class FormMain
             'Initializes the pictureboxs when there are no color data
             If ComboBoxColorSetsCar3.Items.Count < 1 Then
 
-                ' With no sets, the swatches return to black. strCar3 keeps its last values.
+                ' With no sets, the swatches and strCar3 return to defaults, so the next Add uses
+                ' what the swatches show.
                 PictureBoxPrimaryCar3.BackColor = Color.Black
                 PictureBoxPrimaryCar3.Tag = "0,0,0, -, black, # 0, black"
                 PictureBoxSecondaryCar3.BackColor = Color.Black
                 PictureBoxSecondaryCar3.Tag = "0,0,0, -, black, # 0, black"
                 PictureBoxSpecularCar3.BackColor = Color.Black
                 PictureBoxSpecularCar3.Tag = "0,0,0, -, black, # 0, black"
+
+                Dim i As Integer = 0
+
+                For i = 0 To strCar3.Length - 1
+
+                    strCar3(i) = New Colors
+                    strCar3(i).R = 0
+                    strCar3(i).G = 0
+                    strCar3(i).B = 0
+                    strCar3(i).Prefix = "-"
+                    strCar3(i).Radio = "black"
+                    strCar3(i).Number = "# 0"
+                    strCar3(i).Color = "black"
+
+                Next
 
             End If
 
@@ -1373,8 +1389,7 @@ Public Class FormMain
             strCar3(0).Number = strColors(intPrimaryIndex).Number
             strCar3(0).Color = strColors(intPrimaryIndex).Color
             strCar3(0).Radio = strColors(intPrimaryIndex).Radio
-            ' Prefix is not copied from the palette here, so this Tag shows whatever prefix
-            ' strCar3(0) last held.
+            strCar3(0).Prefix = strColors(intPrimaryIndex).Prefix
             PictureBoxPrimaryCar3.Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & strCar3(0).Prefix & ", " & strCar3(0).Radio & ", " & strCar3(0).Number & ", " & strCar3(0).Color
 
             'Secondary
@@ -1387,6 +1402,7 @@ Public Class FormMain
             strCar3(1).Number = strColors(intSecondaryIndex).Number
             strCar3(1).Color = strColors(intSecondaryIndex).Color
             strCar3(1).Radio = strColors(intSecondaryIndex).Radio
+            strCar3(1).Prefix = strColors(intSecondaryIndex).Prefix
             PictureBoxSecondaryCar3.Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & strCar3(1).Prefix & ", " & strCar3(1).Radio & ", " & strCar3(1).Number & ", " & strCar3(1).Color
 
             'Specular
@@ -1399,6 +1415,7 @@ Public Class FormMain
             strCar3(2).Number = strColors(intTertiaryIndex).Number
             strCar3(2).Color = strColors(intTertiaryIndex).Color
             strCar3(2).Radio = strColors(intTertiaryIndex).Radio
+            strCar3(2).Prefix = strColors(intTertiaryIndex).Prefix
             PictureBoxSpecularCar3.Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & strCar3(2).Prefix & ", " & strCar3(2).Radio & ", " & strCar3(2).Number & ", " & strCar3(2).Color
 
         End If
@@ -1816,6 +1833,21 @@ Public Class FormMain
                 PictureBoxTertiaryCar4.BackColor = Color.Black
                 PictureBoxTertiaryCar4.Tag = "0,0,0, -, black, # 0, black"
 
+                Dim i As Integer = 0
+
+                For i = 0 To strCar4.Length - 1
+
+                    strCar4(i) = New Colors
+                    strCar4(i).R = 0
+                    strCar4(i).G = 0
+                    strCar4(i).B = 0
+                    strCar4(i).Prefix = "-"
+                    strCar4(i).Radio = "black"
+                    strCar4(i).Number = "# 0"
+                    strCar4(i).Color = "black"
+
+                Next
+
             End If
 
         End If
@@ -1844,7 +1876,7 @@ Public Class FormMain
             strCar4(0).Number = strColors(intPrimaryIndex).Number
             strCar4(0).Color = strColors(intPrimaryIndex).Color
             strCar4(0).Radio = strColors(intPrimaryIndex).Radio
-            ' Prefix is not copied, so the Tag shows the last prefix held in strCar4(0).
+            strCar4(0).Prefix = strColors(intPrimaryIndex).Prefix
             PictureBoxPrimaryCar4.Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & strCar4(0).Prefix & ", " & strCar4(0).Radio & ", " & strCar4(0).Number & ", " & strCar4(0).Color
 
             'Secondary
@@ -1857,6 +1889,7 @@ Public Class FormMain
             strCar4(1).Number = strColors(intSecondaryIndex).Number
             strCar4(1).Color = strColors(intSecondaryIndex).Color
             strCar4(1).Radio = strColors(intSecondaryIndex).Radio
+            strCar4(1).Prefix = strColors(intSecondaryIndex).Prefix
             PictureBoxSecondaryCar4.Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & strCar4(1).Prefix & ", " & strCar4(1).Radio & ", " & strCar4(1).Number & ", " & strCar4(1).Color
 
             'Specular
@@ -1869,6 +1902,7 @@ Public Class FormMain
             strCar4(2).Number = strColors(intSpecularIndex).Number
             strCar4(2).Color = strColors(intSpecularIndex).Color
             strCar4(2).Radio = strColors(intSpecularIndex).Radio
+            strCar4(2).Prefix = strColors(intSpecularIndex).Prefix
             PictureBoxSpecularCar4.Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & strCar4(2).Prefix & ", " & strCar4(2).Radio & ", " & strCar4(2).Number & ", " & strCar4(2).Color
 
             'Tertiary
@@ -1881,6 +1915,7 @@ Public Class FormMain
             strCar4(3).Number = strColors(intTertiaryIndex).Number
             strCar4(3).Color = strColors(intTertiaryIndex).Color
             strCar4(3).Radio = strColors(intTertiaryIndex).Radio
+            strCar4(3).Prefix = strColors(intTertiaryIndex).Prefix
             PictureBoxTertiaryCar4.Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & strCar4(3).Prefix & ", " & strCar4(3).Radio & ", " & strCar4(3).Number & ", " & strCar4(3).Color
 
         End If
