@@ -1366,7 +1366,8 @@ Public Class FormMain
 
     Private Sub ComboBoxColorSetsCar3_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxColorSetsCar3.SelectedIndexChanged
 
-        If ComboBoxColorSetsCar3.Items.Count > 0 Then
+        ' Removing the selected set raises this with no selection (SelectedIndex -1) on Mono.
+        If ComboBoxColorSetsCar3.SelectedIndex > -1 Then
 
             Dim regex As New Regex("[,]")
             ' A caption "red, # 3, blue, # 12, grey, # 5" splits into six fields. The odd fields "
@@ -1624,12 +1625,11 @@ Public Class FormMain
                     Next
 
                     'Delete three items
-                    For i = 1 To tmpLst.Count - 1
+                    For i = 1 To tmpLst.Count - 1 Step 3
 
-                        ' This finds the first place where three consecutive entries match,
-                        ' stepping one element at a time rather than one group at a time. The
-                        ' stored strings are compared with the integers by value. With duplicate
-                        ' sets, the earliest matching run is the one removed.
+                        ' This finds the first group of three that matches, stepping one group at
+                        ' a time. The stored strings are compared with the integers by value. With
+                        ' duplicate sets, the earliest matching group is the one removed.
                         If tmpLst(i) = intPrimaryIndex And tmpLst(i + 1) = intSecondaryIndex And tmpLst(i + 2) = intTertiaryIndex Then
 
                             ' Removes exactly one group of three.
@@ -1856,7 +1856,8 @@ Public Class FormMain
 
     Private Sub ComboBoxColorSetsCar4_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxColorSetsCar4.SelectedIndexChanged
 
-        If ComboBoxColorSetsCar4.Items.Count > 0 Then
+        ' Removing the selected set raises this with no selection (SelectedIndex -1) on Mono.
+        If ComboBoxColorSetsCar4.SelectedIndex > -1 Then
 
             Dim regex As New Regex("[,]")
             ' Eight fields. The odd ones (1, 3, 5, 7) hold " # N".
@@ -2163,10 +2164,10 @@ Public Class FormMain
                     Next
 
                     'Delete four items
-                    For i = 1 To tmpLst.Count - 1
+                    For i = 1 To tmpLst.Count - 1 Step 4
 
-                        ' This finds the first four consecutive matching entries, stepping one
-                        ' element at a time.
+                        ' This finds the first group of four that matches, stepping one group at a
+                        ' time.
                         If tmpLst(i) = intPrimaryIndex And tmpLst(i + 1) = intSecondaryIndex And tmpLst(i + 2) = intSpecularIndex And tmpLst(i + 3) = intTertiaryIndex Then
 
                             ' Removes exactly one group of four.
