@@ -142,16 +142,45 @@ Module Driver
     End Sub
 
     ''' <summary>
-    ''' Copies a carcols.dat from tests/data into a new folder and returns its path.
+    ''' File > Open on this path, through the real file dialog.
     ''' </summary>
-    Public Function CopyData(strName As String) As String
+    Public Sub OpenFile(frm As FormMain, strPath As String)
+
+        Answer(ChooseFile(strPath))
+        frm.OpenToolStripMenuItem.PerformClick()
+
+    End Sub
+
+    ''' <summary>
+    ''' The lines of a carcols.dat that carry data: no blank or '#' lines, and no black rows
+    ''' "0,0,0,-, black", which Save writes for every unused palette entry.
+    ''' </summary>
+    Public Function DataLines(strPath As String) As String()
+
+        Return IO.File.ReadAllLines(strPath).Where(Function(strLine) strLine <> "" AndAlso Not strLine.StartsWith("#") AndAlso Not Text.RegularExpressions.Regex.IsMatch(strLine, "^0,0,0,-, black\t+# \d+ black$")).ToArray()
+
+    End Function
+
+    ''' <summary>
+    ''' Copies tests/data/carcols.dat into a new folder and returns the copy's path.
+    ''' </summary>
+    Public Function CopyData() As String
 
         Dim strFolder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
         IO.Directory.CreateDirectory(strFolder)
         Dim strPath As String = IO.Path.Combine(strFolder, "carcols.dat")
-        IO.File.Copy(IO.Path.Combine(AppContext.BaseDirectory, "data", strName), strPath)
+        IO.File.Copy(DataFile, strPath)
         Return strPath
 
     End Function
+
+    ''' <summary>
+    ''' The original tests/data/carcols.dat, beside the test assembly.
+    ''' </summary>
+    Public ReadOnly Property DataFile As String
+        Get
+            Return IO.Path.Combine(AppContext.BaseDirectory, "data", "carcols.dat")
+        End Get
+    End Property
 
 End Module

@@ -19,4 +19,20 @@ Public Class StartTests
 
     End Sub
 
+    <Fact>
+    Public Sub ViewStatusBarHidesAndShowsTheStatusStrip()
+
+        RunProgram(
+            Sub(frm)
+                frm.StatusBarToolStripMenuItem.PerformClick()
+                Assert.False(frm.StatusStripMain.Visible)
+                Assert.Equal(576, frm.Height)
+
+                frm.StatusBarToolStripMenuItem.PerformClick()
+                Assert.True(frm.StatusStripMain.Visible)
+                Assert.Equal(600, frm.Height)
+            End Sub)
+
+    End Sub
+
 End Class
