@@ -66,6 +66,13 @@ Public Class FileTests
     Public Sub ExitAsksOnlyAfterEditsAndYesSavesNoQuitsCancelStays()
 
         Dim strPath As String = CopyData()
+        ' Opens the file and makes one edit, a Car3 Add.
+        Dim OpenAndEdit As Action(Of FormMain) =
+            Sub(frm)
+                OpenFile(frm, strPath)
+                Answer(Press("OK"))
+                frm.ButtonAddCar3.PerformClick()
+            End Sub
 
         ' Quits at once with no file open.
         RunProgram(
@@ -77,9 +84,7 @@ Public Class FileTests
 
         RunProgram(
             Sub(frm)
-                OpenFile(frm, strPath)
-                Answer(Press("OK"))
-                frm.ButtonAddCar3.PerformClick()
+                OpenAndEdit(frm)
 
                 Answer(Press("Cancel"))
                 frm.ExitToolStripMenuItem.PerformClick()
@@ -94,9 +99,7 @@ Public Class FileTests
 
         RunProgram(
             Sub(frm)
-                OpenFile(frm, strPath)
-                Answer(Press("OK"))
-                frm.ButtonAddCar3.PerformClick()
+                OpenAndEdit(frm)
 
                 Answer(Press("Yes"))
                 frm.ExitToolStripMenuItem.PerformClick()
