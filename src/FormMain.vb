@@ -169,9 +169,9 @@ Public Class FormMain
             Dim tmpStr6() As String
             Dim i As Integer = 0
 
-            ' The outer loop exits only through the Exit Do after the car4 section's "end" line.
-            ' The file therefore needs a car4 section after col and car3. Lines outside the three
-            ' sections are read and ignored.
+            ' The outer loop exits through the Exit Do after the car4 section's "end" line, or at
+            ' the end of the file, where ReadLine returns Nothing and each section ends too. Lines
+            ' outside the three sections are read and ignored.
             Do
 
                 strRead = FileReadStreamIn.ReadLine()
@@ -187,7 +187,7 @@ Public Class FormMain
 
                         strRead = FileReadStreamIn.ReadLine()
 
-                        If strRead = "end" Then
+                        If strRead = "end" Or strRead Is Nothing Then
 
                             Exit Do
 
@@ -270,7 +270,7 @@ Public Class FormMain
 
                         strRead = FileReadStreamIn.ReadLine()
 
-                        If strRead = "end" Then
+                        If strRead = "end" Or strRead Is Nothing Then
 
                             Exit Do
 
@@ -302,12 +302,11 @@ Public Class FormMain
                                 For intSplitCounter1 = 0 To tmpStr3(intSplitCounter).Length - 1
 
                                     ' A field with an inner space, such as "admiral 1", is split
-                                    ' at spaces and only its first two parts are kept. The rebuild
-                                    ' runs once for every space found, and each run appends to the
-                                    ' same tmpLst.
+                                    ' at runs of spaces and only its first two parts are kept. The
+                                    ' rebuild runs once, at the first space found.
                                     If tmpStr3(intSplitCounter).Substring(intSplitCounter1, 1) = " " Then
 
-                                        regex2 = New Regex("[ ]")
+                                        regex2 = New Regex("[ ]+")
                                         tmpStr4 = regex2.Split(tmpStr3(intSplitCounter))
 
                                         intArrayCount = 0
@@ -326,6 +325,8 @@ Public Class FormMain
                                             tmpLst.Add(tmpStr3(intArrayCount))
 
                                         Next
+
+                                        Exit For
 
                                     End If
 
@@ -371,7 +372,7 @@ Public Class FormMain
 
                         strRead = FileReadStreamIn.ReadLine()
 
-                        If strRead = "end" Then
+                        If strRead = "end" Or strRead Is Nothing Then
 
                             Exit Do
 
@@ -400,7 +401,7 @@ Public Class FormMain
 
                                     If tmpStr5(intSplitCounter).Substring(intSplitCounter1, 1) = " " Then
 
-                                        regex2 = New Regex("[ ]")
+                                        regex2 = New Regex("[ ]+")
                                         tmpStr6 = regex2.Split(tmpStr5(intSplitCounter))
 
                                         intArrayCount1 = 0
@@ -419,6 +420,8 @@ Public Class FormMain
                                             tmpLst1.Add(tmpStr5(intArrayCount1))
 
                                         Next
+
+                                        Exit For
 
                                     End If
 
@@ -455,7 +458,7 @@ Public Class FormMain
 
                 End If
 
-            Loop
+            Loop Until strRead Is Nothing
 
             FileReadStreamIn.Close()
             FileStreamIn.Close()
@@ -468,8 +471,12 @@ Public Class FormMain
             Next
 
             ' Setting SelectedIndex raises SelectedIndexChanged, which fills the colour sets for
-            ' the first car. It throws if the file held no car3 entries.
-            ComboBoxNameCar3.SelectedIndex = 0
+            ' the first car. A file without car3 entries leaves the panel empty.
+            If ComboBoxNameCar3.Items.Count > 0 Then
+
+                ComboBoxNameCar3.SelectedIndex = 0
+
+            End If
 
             For i = 0 To lstCar4.Count - 1
 
@@ -478,9 +485,13 @@ Public Class FormMain
 
             Next
 
-            ' As for car3, this needs at least one car4 entry and fills the car4 colour sets
-            ' through the change handler.
-            ComboBoxNameCar4.SelectedIndex = 0
+            ' As for car3, this fills the car4 colour sets through the change handler when there
+            ' is a car4 entry.
+            If ComboBoxNameCar4.Items.Count > 0 Then
+
+                ComboBoxNameCar4.SelectedIndex = 0
+
+            End If
 
             strFileChecker = New IO.FileInfo(OpenFileDialogMain.FileName)
 
@@ -502,13 +513,12 @@ Public Class FormMain
                     Catch ex As Exception
 
                         ' Exception.Message is always a String, so this case matches every
-                        ' exception. Any failure, whatever its cause, is reported with the
-                        ' access-denied text.
+                        ' exception. Each failure is reported with its own message.
                         Select Case ex.Message.GetTypeCode
 
                             Case System.TypeCode.String
 
-                                MessageBox.Show("Access is denied. You may not have administrative privileges or the folder is read-only.", "Carcols Editor v1.2 - GTAIV", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                MessageBox.Show(ex.Message, "Carcols Editor v1.2 - GTAIV", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                         End Select
 
@@ -541,7 +551,7 @@ Public Class FormMain
 
                     Case System.TypeCode.String
 
-                        MessageBox.Show("Access is denied. You may not have administrative privileges or the folder is read-only.", "Carcols Editor v1.2 - GTAIV", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBox.Show(ex.Message, "Carcols Editor v1.2 - GTAIV", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Select
 
@@ -569,7 +579,7 @@ Public Class FormMain
 
                     Case System.TypeCode.String
 
-                        MessageBox.Show("Access is denied. You may not have administrative privileges or the folder is read-only.", "Carcols Editor v1.2 - GTAIV", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        MessageBox.Show(ex.Message, "Carcols Editor v1.2 - GTAIV", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
                 End Select
 
@@ -710,8 +720,8 @@ Public Class FormMain
                     'Save the changes
                     picColors(intPictureBoxNumber).Tag = ColorDialogMain.Color.R & "," & ColorDialogMain.Color.G & "," & ColorDialogMain.Color.B & ", " & frmColorDetails.ComboBoxRadioPrefix.Text & ", " & frmColorDetails.ComboBoxRadioColor.Text & ", # " & intPictureBoxNumber & ", " & frmColorDetails.TextBoxColorName.Text
                     ' The swatch's BackColor has already changed, but strColors and the Tag change
-                    ' only if the details form also returns OK. Save writes strColors, so a
-                    ' cancelled details form leaves the swatch showing a colour that is not saved.
+                    ' only if the details form also returns OK. A cancelled details form puts the
+                    ' stored colour back on the swatch.
                     strColors(intPictureBoxNumber).R = ColorDialogMain.Color.R
                     strColors(intPictureBoxNumber).G = ColorDialogMain.Color.G
                     strColors(intPictureBoxNumber).B = ColorDialogMain.Color.B
@@ -726,6 +736,10 @@ Public Class FormMain
                     ' Car colour-set captions are built from strColors when a car is selected.
                     ' Palette edits show there only after the car is chosen again.
                     booFileEdited = True
+
+                Else
+
+                    picColors(intPictureBoxNumber).BackColor = Color.FromArgb(strColors(intPictureBoxNumber).R, strColors(intPictureBoxNumber).G, strColors(intPictureBoxNumber).B)
 
                 End If
 
@@ -1550,12 +1564,12 @@ Public Class FormMain
     'Adds a colorset
     Private Sub ButtonAddCar3_Click(sender As Object, e As EventArgs) Handles ButtonAddCar3.Click
 
-        If booFileOpen Then
+        ' Does nothing while no car is selected, as after opening a file without car3 entries.
+        If booFileOpen And ComboBoxNameCar3.SelectedIndex > -1 Then
 
             Dim intSpecularInt As Integer
             Dim intSecondaryInt As Integer
             Dim intPrimaryInt As Integer
-            ' Requires a selected car. lstCar3(-1) throws.
             Dim tmpStr() As String = lstCar3(ComboBoxNameCar3.SelectedIndex).ToArray
             ' Grows the entry by one group of three.
             ReDim Preserve tmpStr(tmpStr.Length - 1 + 3)
@@ -2088,13 +2102,13 @@ Public Class FormMain
     'Adds a colorset
     Private Sub ButtonAddCar4_Click(sender As Object, e As EventArgs) Handles ButtonAddCar4.Click
 
-        If booFileOpen Then
+        ' Does nothing while no car is selected, as after opening a file without car4 entries.
+        If booFileOpen And ComboBoxNameCar4.SelectedIndex > -1 Then
 
             Dim intTertiaryInt As Integer
             Dim intSpecularInt As Integer
             Dim intSecondaryInt As Integer
             Dim intPrimaryInt As Integer
-            ' Requires a selected car. lstCar4(-1) throws.
             Dim tmpStr() As String = lstCar4(ComboBoxNameCar4.SelectedIndex).ToArray
             ' Grows the entry by one group of four.
             ReDim Preserve tmpStr(tmpStr.Length - 1 + 4)

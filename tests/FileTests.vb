@@ -36,6 +36,19 @@ Public Class FileTests
                 frm.SaveToolStripMenuItem.PerformClick()
                 Assert.Equal(DataLines(DataFile), DataLines(strSaveAs))
                 Assert.Equal(File.ReadAllText(DataFile), File.ReadAllText(strPath))
+
+                ' A file that stops after col, or inside car4 with no "end", opens with what it
+                ' holds, and Add with no car does nothing.
+                Dim strText As String = File.ReadAllText(DataFile)
+                File.WriteAllText(strSaveAs, strText.Substring(0, strText.IndexOf("car3")))
+                OpenFile(frm, strSaveAs)
+                Assert.Equal("48,48,48, dark, grey, # 2, graphite", frm.picColors(2).Tag)
+                Assert.Equal(0, frm.ComboBoxNameCar3.Items.Count + frm.ComboBoxNameCar4.Items.Count)
+                frm.ButtonAddCar3.PerformClick()
+                frm.ButtonAddCar4.PerformClick()
+                File.WriteAllText(strSaveAs, strText.Substring(0, strText.LastIndexOf("end")))
+                OpenFile(frm, strSaveAs)
+                Assert.Equal({"cavalcade", "emptycar"}, frm.ComboBoxNameCar4.Items.Cast(Of String))
             End Sub)
 
     End Sub
