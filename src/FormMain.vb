@@ -594,8 +594,8 @@ Public Class FormMain
     ''' </summary>
     Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
 
-        ' Cancel, or closing the prompt, leaves the program running. The Save on Yes is not inside
-        ' a Try here, so a write failure is not caught in this handler.
+        ' Cancel, or closing the prompt, leaves the program running. On Yes, a Save that fails
+        ' shows its error and leaves the program running with the edits.
         If booFileOpen Then
 
             If booFileEdited Then
@@ -605,8 +605,13 @@ Public Class FormMain
                 If SaveMessageBox = Windows.Forms.DialogResult.Yes Then
 
                     'Save
-                    Save()
-                    Application.Exit()
+                    SaveToolStripMenuItem_Click(sender, e)
+
+                    If Not booFileEdited Then
+
+                        Application.Exit()
+
+                    End If
 
                 ElseIf SaveMessageBox = Windows.Forms.DialogResult.No Then
 

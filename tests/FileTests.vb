@@ -114,6 +114,13 @@ Public Class FileTests
             Sub(frm)
                 OpenAndEdit(frm)
 
+                ' A Save that fails keeps the program running; once it can save, Yes quits.
+                Directory.Delete(Path.GetDirectoryName(strPath), True)
+                Answer(Press("Yes"), Press("OK"))
+                frm.ExitToolStripMenuItem.PerformClick()
+                Assert.False(frm.IsDisposed)
+                Directory.CreateDirectory(Path.GetDirectoryName(strPath))
+
                 Answer(Press("Yes"))
                 frm.ExitToolStripMenuItem.PerformClick()
                 Assert.True(frm.IsDisposed)
