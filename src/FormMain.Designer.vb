@@ -60,9 +60,9 @@ Partial Class FormMain
         Me.LabelNameCar3 = New System.Windows.Forms.Label()
         Me.GroupBoxCar4 = New System.Windows.Forms.GroupBox()
         Me.PictureBoxTertiaryCar4 = New System.Windows.Forms.PictureBox()
-        Me.LabelQuaternaryCar4 = New System.Windows.Forms.Label()
-        Me.PictureBoxSpecularCar4 = New System.Windows.Forms.PictureBox()
         Me.LabelTertiaryCar4 = New System.Windows.Forms.Label()
+        Me.PictureBoxSpecularCar4 = New System.Windows.Forms.PictureBox()
+        Me.LabelSpecularCar4 = New System.Windows.Forms.Label()
         Me.ButtonRemoveAllCar4 = New System.Windows.Forms.Button()
         Me.ButtonRemoveCar4 = New System.Windows.Forms.Button()
         Me.ButtonAddCar4 = New System.Windows.Forms.Button()
@@ -403,9 +403,9 @@ Partial Class FormMain
         'GroupBoxCar4
         '
         Me.GroupBoxCar4.Controls.Add(Me.PictureBoxTertiaryCar4)
-        Me.GroupBoxCar4.Controls.Add(Me.LabelQuaternaryCar4)
-        Me.GroupBoxCar4.Controls.Add(Me.PictureBoxSpecularCar4)
         Me.GroupBoxCar4.Controls.Add(Me.LabelTertiaryCar4)
+        Me.GroupBoxCar4.Controls.Add(Me.PictureBoxSpecularCar4)
+        Me.GroupBoxCar4.Controls.Add(Me.LabelSpecularCar4)
         Me.GroupBoxCar4.Controls.Add(Me.ButtonRemoveAllCar4)
         Me.GroupBoxCar4.Controls.Add(Me.ButtonRemoveCar4)
         Me.GroupBoxCar4.Controls.Add(Me.ButtonAddCar4)
@@ -436,15 +436,15 @@ Partial Class FormMain
         Me.PictureBoxTertiaryCar4.TabIndex = 35
         Me.PictureBoxTertiaryCar4.TabStop = False
         '
-        'LabelQuaternaryCar4
+        'LabelTertiaryCar4
         '
-        Me.LabelQuaternaryCar4.AutoSize = True
-        Me.LabelQuaternaryCar4.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.LabelQuaternaryCar4.Location = New System.Drawing.Point(200, 112)
-        Me.LabelQuaternaryCar4.Name = "LabelQuaternaryCar4"
-        Me.LabelQuaternaryCar4.Size = New System.Drawing.Size(42, 13)
-        Me.LabelQuaternaryCar4.TabIndex = 7
-        Me.LabelQuaternaryCar4.Text = "Tertiary"
+        Me.LabelTertiaryCar4.AutoSize = True
+        Me.LabelTertiaryCar4.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.LabelTertiaryCar4.Location = New System.Drawing.Point(200, 112)
+        Me.LabelTertiaryCar4.Name = "LabelTertiaryCar4"
+        Me.LabelTertiaryCar4.Size = New System.Drawing.Size(42, 13)
+        Me.LabelTertiaryCar4.TabIndex = 7
+        Me.LabelTertiaryCar4.Text = "Tertiary"
         '
         'PictureBoxSpecularCar4
         '
@@ -456,15 +456,15 @@ Partial Class FormMain
         Me.PictureBoxSpecularCar4.TabIndex = 33
         Me.PictureBoxSpecularCar4.TabStop = False
         '
-        'LabelTertiaryCar4
+        'LabelSpecularCar4
         '
-        Me.LabelTertiaryCar4.AutoSize = True
-        Me.LabelTertiaryCar4.FlatStyle = System.Windows.Forms.FlatStyle.System
-        Me.LabelTertiaryCar4.Location = New System.Drawing.Point(136, 112)
-        Me.LabelTertiaryCar4.Name = "LabelTertiaryCar4"
-        Me.LabelTertiaryCar4.Size = New System.Drawing.Size(49, 13)
-        Me.LabelTertiaryCar4.TabIndex = 6
-        Me.LabelTertiaryCar4.Text = "Specular"
+        Me.LabelSpecularCar4.AutoSize = True
+        Me.LabelSpecularCar4.FlatStyle = System.Windows.Forms.FlatStyle.System
+        Me.LabelSpecularCar4.Location = New System.Drawing.Point(136, 112)
+        Me.LabelSpecularCar4.Name = "LabelSpecularCar4"
+        Me.LabelSpecularCar4.Size = New System.Drawing.Size(49, 13)
+        Me.LabelSpecularCar4.TabIndex = 6
+        Me.LabelSpecularCar4.Text = "Specular"
         '
         'ButtonRemoveAllCar4
         '
@@ -660,9 +660,9 @@ Partial Class FormMain
     Friend WithEvents LabelNameCar3 As System.Windows.Forms.Label
     Friend WithEvents GroupBoxCar4 As System.Windows.Forms.GroupBox
     Friend WithEvents PictureBoxTertiaryCar4 As System.Windows.Forms.PictureBox
-    Friend WithEvents LabelQuaternaryCar4 As System.Windows.Forms.Label
-    Friend WithEvents PictureBoxSpecularCar4 As System.Windows.Forms.PictureBox
     Friend WithEvents LabelTertiaryCar4 As System.Windows.Forms.Label
+    Friend WithEvents PictureBoxSpecularCar4 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelSpecularCar4 As System.Windows.Forms.Label
     Friend WithEvents ButtonRemoveAllCar4 As System.Windows.Forms.Button
     Friend WithEvents ButtonRemoveCar4 As System.Windows.Forms.Button
     Friend WithEvents ButtonAddCar4 As System.Windows.Forms.Button
