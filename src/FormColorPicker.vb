@@ -12,19 +12,19 @@ Public Class FormColorPicker
 
         'Define
         Dim intX As Integer = 0
-        Dim intY As Integer = 0
-        Dim intI As Integer = 0
+        Dim intPosX As Integer = 0
+        Dim intPosY As Integer = 0
 
         'Generate Pictureboxes Used for Selecting colors
-        intI = 16
+        intPosY = 16
         Do
-            intY = 8
+            intPosX = 8
             Do
                 picColors(intX) = New PictureBox
                 With picColors(intX)
                     .BackColor = Color.Black
                     .BorderStyle = BorderStyle.FixedSingle
-                    .Location = New Point(intY, intI)
+                    .Location = New Point(intPosX, intPosY)
                     .Name = "PictureBoxColors" & intX
                     .Size = New Size(24, 24)
                     .Tag = "0,0,0, # " & intX & ", black, black"
@@ -35,13 +35,13 @@ Public Class FormColorPicker
                 intX += 1
                 ' The last row stops after 15 swatches, so 15 rows of 16 plus 15 fill exactly the
                 ' 255 slots 0-254.
-                If intI = 376 And intY = 344 Then
+                If intPosY = 376 And intPosX = 344 Then
                     Exit Do
                 End If
-                intY += 24
-            Loop Until intY > 368
-            intI += 24
-        Loop Until intI > 376
+                intPosX += 24
+            Loop Until intPosX > 368
+            intPosY += 24
+        Loop Until intPosY > 376
 
         'Set Existing Colorpalette
         For intX = 0 To picColors.Length - 1
