@@ -1354,27 +1354,7 @@ Public Class FormMain
 
                 ' With no sets, the swatches and strCar3 return to defaults, so the next Add uses
                 ' what the swatches show.
-                PictureBoxPrimaryCar3.BackColor = Color.Black
-                PictureBoxPrimaryCar3.Tag = "0,0,0, -, black, # 0, black"
-                PictureBoxSecondaryCar3.BackColor = Color.Black
-                PictureBoxSecondaryCar3.Tag = "0,0,0, -, black, # 0, black"
-                PictureBoxSpecularCar3.BackColor = Color.Black
-                PictureBoxSpecularCar3.Tag = "0,0,0, -, black, # 0, black"
-
-                Dim i As Integer = 0
-
-                For i = 0 To strCar3.Length - 1
-
-                    strCar3(i) = New Colors
-                    strCar3(i).R = 0
-                    strCar3(i).G = 0
-                    strCar3(i).B = 0
-                    strCar3(i).Prefix = "-"
-                    strCar3(i).Radio = "black"
-                    strCar3(i).Number = "# 0"
-                    strCar3(i).Color = "black"
-
-                Next
+                InitializeCar3()
 
             End If
 
@@ -1683,25 +1663,7 @@ Public Class FormMain
 
                         ' The swatches and strCar3 return to defaults, so the next Add uses index
                         ' 0.
-                        PictureBoxPrimaryCar3.BackColor = Color.Black
-                        PictureBoxPrimaryCar3.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxSecondaryCar3.BackColor = Color.Black
-                        PictureBoxSecondaryCar3.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxSpecularCar3.BackColor = Color.Black
-                        PictureBoxSpecularCar3.Tag = "0,0,0, -, black, # 0, black"
-
-                        For i = 0 To strCar3.Length - 1
-
-                            strCar3(i) = New Colors
-                            strCar3(i).R = 0
-                            strCar3(i).G = 0
-                            strCar3(i).B = 0
-                            strCar3(i).Prefix = "-"
-                            strCar3(i).Radio = "black"
-                            strCar3(i).Number = "# 0"
-                            strCar3(i).Color = "black"
-
-                        Next
+                        InitializeCar3()
 
                         ButtonRemoveCar3.Enabled = False
                         ButtonRemoveAllCar3.Enabled = False
@@ -1762,25 +1724,7 @@ Public Class FormMain
                     'Initializes search details if no items exist
                     If ComboBoxColorSetsCar3.Items.Count < 1 Then
 
-                        PictureBoxPrimaryCar3.BackColor = Color.Black
-                        PictureBoxPrimaryCar3.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxSecondaryCar3.BackColor = Color.Black
-                        PictureBoxSecondaryCar3.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxSpecularCar3.BackColor = Color.Black
-                        PictureBoxSpecularCar3.Tag = "0,0,0, -, black, # 0, black"
-
-                        For i = 0 To strCar3.Length - 1
-
-                            strCar3(i) = New Colors
-                            strCar3(i).R = 0
-                            strCar3(i).G = 0
-                            strCar3(i).B = 0
-                            strCar3(i).Prefix = "-"
-                            strCar3(i).Radio = "black"
-                            strCar3(i).Number = "# 0"
-                            strCar3(i).Color = "black"
-
-                        Next
+                        InitializeCar3()
 
                         ButtonRemoveCar3.Enabled = False
                         ButtonRemoveAllCar3.Enabled = False
@@ -1795,6 +1739,35 @@ Public Class FormMain
             End If
 
         End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Initializes the car3 picture boxes and strCar3 when there are no color sets
+    ''' </summary>
+    Private Sub InitializeCar3()
+
+        PictureBoxPrimaryCar3.BackColor = Color.Black
+        PictureBoxPrimaryCar3.Tag = "0,0,0, -, black, # 0, black"
+        PictureBoxSecondaryCar3.BackColor = Color.Black
+        PictureBoxSecondaryCar3.Tag = "0,0,0, -, black, # 0, black"
+        PictureBoxSpecularCar3.BackColor = Color.Black
+        PictureBoxSpecularCar3.Tag = "0,0,0, -, black, # 0, black"
+
+        Dim i As Integer = 0
+
+        For i = 0 To strCar3.Length - 1
+
+            strCar3(i) = New Colors
+            strCar3(i).R = 0
+            strCar3(i).G = 0
+            strCar3(i).B = 0
+            strCar3(i).Prefix = "-"
+            strCar3(i).Radio = "black"
+            strCar3(i).Number = "# 0"
+            strCar3(i).Color = "black"
+
+        Next
 
     End Sub
 
@@ -1843,29 +1816,7 @@ Public Class FormMain
             'Initializes the pictureboxs when there are no color data
             If ComboBoxColorSetsCar4.Items.Count < 1 Then
 
-                PictureBoxPrimaryCar4.BackColor = Color.Black
-                PictureBoxPrimaryCar4.Tag = "0,0,0, -, black, # 0, black"
-                PictureBoxSecondaryCar4.BackColor = Color.Black
-                PictureBoxSecondaryCar4.Tag = "0,0,0, -, black, # 0, black"
-                PictureBoxSpecularCar4.BackColor = Color.Black
-                PictureBoxSpecularCar4.Tag = "0,0,0, -, black, # 0, black"
-                PictureBoxTertiaryCar4.BackColor = Color.Black
-                PictureBoxTertiaryCar4.Tag = "0,0,0, -, black, # 0, black"
-
-                Dim i As Integer = 0
-
-                For i = 0 To strCar4.Length - 1
-
-                    strCar4(i) = New Colors
-                    strCar4(i).R = 0
-                    strCar4(i).G = 0
-                    strCar4(i).B = 0
-                    strCar4(i).Prefix = "-"
-                    strCar4(i).Radio = "black"
-                    strCar4(i).Number = "# 0"
-                    strCar4(i).Color = "black"
-
-                Next
+                InitializeCar4()
 
             End If
 
@@ -2219,27 +2170,7 @@ Public Class FormMain
                     ' The swatches and strCar4 return to defaults, so the next Add uses index 0.
                     If ComboBoxColorSetsCar4.Items.Count < 1 Then
 
-                        PictureBoxPrimaryCar4.BackColor = Color.Black
-                        PictureBoxPrimaryCar4.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxSecondaryCar4.BackColor = Color.Black
-                        PictureBoxSecondaryCar4.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxSpecularCar4.BackColor = Color.Black
-                        PictureBoxSpecularCar4.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxTertiaryCar4.BackColor = Color.Black
-                        PictureBoxTertiaryCar4.Tag = "0,0,0, -, black, # 0, black"
-
-                        For i = 0 To strCar4.Length - 1
-
-                            strCar4(i) = New Colors
-                            strCar4(i).R = 0
-                            strCar4(i).G = 0
-                            strCar4(i).B = 0
-                            strCar4(i).Prefix = "-"
-                            strCar4(i).Radio = "black"
-                            strCar4(i).Number = "# 0"
-                            strCar4(i).Color = "black"
-
-                        Next
+                        InitializeCar4()
 
                         ButtonRemoveCar4.Enabled = False
                         ButtonRemoveAllCar4.Enabled = False
@@ -2300,27 +2231,7 @@ Public Class FormMain
                     'Initializes search details if no items exist
                     If ComboBoxColorSetsCar4.Items.Count < 1 Then
 
-                        PictureBoxPrimaryCar4.BackColor = Color.Black
-                        PictureBoxPrimaryCar4.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxSecondaryCar4.BackColor = Color.Black
-                        PictureBoxSecondaryCar4.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxSpecularCar4.BackColor = Color.Black
-                        PictureBoxSpecularCar4.Tag = "0,0,0, -, black, # 0, black"
-                        PictureBoxTertiaryCar4.BackColor = Color.Black
-                        PictureBoxTertiaryCar4.Tag = "0,0,0, -, black, # 0, black"
-
-                        For i = 0 To strCar4.Length - 1
-
-                            strCar4(i) = New Colors
-                            strCar4(i).R = 0
-                            strCar4(i).G = 0
-                            strCar4(i).B = 0
-                            strCar4(i).Prefix = "-"
-                            strCar4(i).Radio = "black"
-                            strCar4(i).Number = "# 0"
-                            strCar4(i).Color = "black"
-
-                        Next
+                        InitializeCar4()
 
                         ButtonRemoveCar4.Enabled = False
                         ButtonRemoveAllCar4.Enabled = False
@@ -2334,6 +2245,37 @@ Public Class FormMain
             End If
 
         End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Initializes the car4 picture boxes and strCar4 when there are no color sets
+    ''' </summary>
+    Private Sub InitializeCar4()
+
+        PictureBoxPrimaryCar4.BackColor = Color.Black
+        PictureBoxPrimaryCar4.Tag = "0,0,0, -, black, # 0, black"
+        PictureBoxSecondaryCar4.BackColor = Color.Black
+        PictureBoxSecondaryCar4.Tag = "0,0,0, -, black, # 0, black"
+        PictureBoxSpecularCar4.BackColor = Color.Black
+        PictureBoxSpecularCar4.Tag = "0,0,0, -, black, # 0, black"
+        PictureBoxTertiaryCar4.BackColor = Color.Black
+        PictureBoxTertiaryCar4.Tag = "0,0,0, -, black, # 0, black"
+
+        Dim i As Integer = 0
+
+        For i = 0 To strCar4.Length - 1
+
+            strCar4(i) = New Colors
+            strCar4(i).R = 0
+            strCar4(i).G = 0
+            strCar4(i).B = 0
+            strCar4(i).Prefix = "-"
+            strCar4(i).Radio = "black"
+            strCar4(i).Number = "# 0"
+            strCar4(i).Color = "black"
+
+        Next
 
     End Sub
 
